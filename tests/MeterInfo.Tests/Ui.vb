@@ -1,0 +1,102 @@
+Imports System.Reflection
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs a test on a thread of its own, as the program's UI thread, so that each test gets new
+''' default form instances, and answers the modal windows that the code under test opens.
+''' </summary>
+Public Module Ui
+
+    ''' <summary>The texts of the message boxes shown, in order.</summary>
+    Public ReadOnly Messages As New List(Of String)
+    Private ReadOnly queAnswers As New Queue(Of Object)
+    Private WithEvents tmrAnswer As System.Windows.Forms.Timer
+
+    Public ReadOnly Property Home As String = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
+
+    Public Sub RunUi(ByVal test As Action)
+        Dim exError As Exception = Nothing
+        Dim thrUi As New Thread(Sub()
+                                    Messages.Clear()
+                                    queAnswers.Clear()
+                                    tmrAnswer = New System.Windows.Forms.Timer With {.Interval = 50}
+                                    tmrAnswer.Start()
+                                    Try
+                                        test()
+                                    Catch ex As Exception
+                                        exError = ex
+                                    Finally
+                                        tmrAnswer.Dispose()
+                                        For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList
+                                            frm.Close()
+                                        Next
+                                    End Try
+                                End Sub)
+        thrUi.SetApartmentState(ApartmentState.STA)
+        thrUi.Start()
+        thrUi.Join()
+        If exError IsNot Nothing Then Throw New Exception(exError.Message, exError)
+    End Sub
+
+    ''' <summary>
+    ''' Queues answers for the next modal windows: a DialogResult for a message box, a path for a
+    ''' file dialog, or Nothing to cancel a file dialog. A message box with no answer queued gets OK.
+    ''' </summary>
+    Public Sub Answer(ByVal ParamArray objAnswers() As Object)
+        For Each obj As Object In objAnswers
+            queAnswers.Enqueue(obj)
+        Next
+    End Sub
+
+    Private Function FieldOf(ByVal obj As Object, ByVal strName As String) As Object
+        Dim t As Type = obj.GetType
+        Do Until t.GetField(strName, BindingFlags.Instance Or BindingFlags.NonPublic) IsNot Nothing
+            t = t.BaseType
+        Loop
+        Return t.GetField(strName, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(obj)
+    End Function
+
+    Private Sub tmrAnswer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmrAnswer.Tick
+        For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList
+            If Not frm.Visible Then Continue For
+            Select Case frm.GetType.Name
+                Case "MessageBoxForm"
+                    Messages.Add(CStr(FieldOf(frm, "msgbox_text")))
+                    frm.DialogResult = If(queAnswers.Count > 0, CType(queAnswers.Dequeue(), DialogResult), DialogResult.OK)
+                Case "DialogForm"
+                    Dim objPath As Object = If(queAnswers.Count > 0, queAnswers.Dequeue(), Nothing)
+                    Dim dlg As Object = FieldOf(frm, "owner")
+                    If objPath Is Nothing Then
+                        CType(FieldOf(dlg, "cancelButton"), Button).PerformClick()
+                    Else
+                        CType(FieldOf(dlg, "fileNameComboBox"), ComboBox).Text = CStr(objPath)
+                        CType(FieldOf(dlg, "openSaveButton"), Button).PerformClick()
+                    End If
+                Case Else
+                    Continue For
+            End Select
+            Exit For
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Starts the main form as the program does, on a fresh registry key and with no log files.
+    ''' </summary>
+    Public Function StartMain() As MeterInfo.frmMain
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\Telvelia.com", False)
+        For Each strFile As String In Directory.GetFiles(Home, "Meter Info*")
+            File.Delete(strFile)
+        Next
+        Dim frm As MeterInfo.frmMain = MeterInfo.My.MyProject.Forms.frmMain
+        frm.Show()
+        Application.DoEvents()
+        Return frm
+    End Function
+
+    Public Function RegistryValue(ByVal strKey As String, ByVal strName As String) As Object
+        Return Microsoft.Win32.Registry.GetValue("HKEY_CURRENT_USER\Software\Telvelia.com\Meter Info\" & strKey, strName, Nothing)
+    End Function
+
+End Module
