@@ -95,8 +95,53 @@ Public Module Ui
         Return frm
     End Function
 
+    Public ReadOnly Property LogFile As String = Path.Combine(Home, "Meter Info.txt")
+
+    Public Function Stub(ByVal strName As String) As String
+        Return Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs", strName))
+    End Function
+
     Public Function RegistryValue(ByVal strKey As String, ByVal strName As String) As Object
         Return Microsoft.Win32.Registry.GetValue("HKEY_CURRENT_USER\Software\Telvelia.com\Meter Info\" & strKey, strName, Nothing)
     End Function
 
 End Module
+
+''' <summary>
+''' Runs a serial-port stand-in from stubs/ on a port of its own, and stops it on Dispose.
+''' </summary>
+Public Class StandIn
+    Implements IDisposable
+
+    Private Shared intLastPort As Integer = 60
+    Public ReadOnly Port As String
+    Private ReadOnly prcStandIn As Process
+
+    ''' <summary>The meter, sending these lines one every strInterval seconds once the port is open.</summary>
+    Public Sub New(ByVal strLines As IEnumerable(Of String), Optional ByVal strInterval As String = "0.02")
+        Me.New("meter", "-i " & strInterval & " " & WriteLines(strLines))
+    End Sub
+
+    Public Sub New(ByVal strStub As String, ByVal strArguments As String)
+        intLastPort += 1
+        Port = "/dev/ttyUSB" & intLastPort
+        prcStandIn = Process.Start(New ProcessStartInfo(Stub(strStub), "-p " & Port & " " & strArguments) With {.UseShellExecute = False})
+        Dim dteEnd As Date = Now.AddSeconds(10)
+        Do Until File.Exists(Port) Or Now > dteEnd
+            Threading.Thread.Sleep(50)
+        Loop
+    End Sub
+
+    Private Shared Function WriteLines(ByVal strLines As IEnumerable(Of String)) As String
+        Dim strFile As String = Path.GetTempFileName()
+        File.WriteAllLines(strFile, strLines)
+        Return strFile
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ' A TERM lets socat remove its link.
+        Process.Start("kill", prcStandIn.Id.ToString).WaitForExit()
+        prcStandIn.WaitForExit()
+    End Sub
+
+End Class
