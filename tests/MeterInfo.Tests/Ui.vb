@@ -42,7 +42,8 @@ Public Module Ui
 
     ''' <summary>
     ''' Queues answers for the next modal windows: a DialogResult for a message box, a path for a
-    ''' file dialog, or Nothing to cancel a file dialog. A message box with no answer queued gets OK.
+    ''' file dialog, or Nothing to cancel it, and an Action(Of Form) for another modal form, which
+    ''' it runs with that form. A message box with no answer queued gets OK.
     ''' </summary>
     Public Sub Answer(ByVal ParamArray objAnswers() As Object)
         For Each obj As Object In objAnswers
@@ -75,7 +76,9 @@ Public Module Ui
                         CType(FieldOf(dlg, "openSaveButton"), Button).PerformClick()
                     End If
                 Case Else
-                    Continue For
+                    ' Any other modal form goes to the next answer that is an action.
+                    If Not frm.Modal OrElse queAnswers.Count = 0 OrElse Not TypeOf queAnswers.Peek() Is Action(Of Form) Then Continue For
+                    CType(queAnswers.Dequeue(), Action(Of Form))(frm)
             End Select
             Exit For
         Next
