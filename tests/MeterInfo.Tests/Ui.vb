@@ -16,28 +16,49 @@ Public Module Ui
 
     Public ReadOnly Property Home As String = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
 
+    Private exFailure As Exception
+
     Public Sub RunUi(ByVal test As Action)
-        Dim exError As Exception = Nothing
         Dim thrUi As New Thread(Sub()
+                                    exFailure = Nothing
                                     Messages.Clear()
                                     queAnswers.Clear()
+                                    AddHandler Application.ThreadException, AddressOf ThreadFailed
                                     tmrAnswer = New System.Windows.Forms.Timer With {.Interval = 50}
                                     tmrAnswer.Start()
                                     Try
                                         test()
                                     Catch ex As Exception
-                                        exError = ex
+                                        Fail(ex)
                                     Finally
+                                        RemoveHandler Application.ThreadException, AddressOf ThreadFailed
                                         tmrAnswer.Dispose()
-                                        For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList
-                                            frm.Close()
-                                        Next
+                                        CloseAll()
                                     End Try
                                 End Sub)
         thrUi.SetApartmentState(ApartmentState.STA)
         thrUi.Start()
-        thrUi.Join()
-        If exError IsNot Nothing Then Throw New Exception(exError.Message, exError)
+        If Not thrUi.Join(TimeSpan.FromMinutes(2)) Then Throw New TimeoutException("The test's window did not close.")
+        If exFailure IsNot Nothing Then Throw New Exception(exFailure.Message, exFailure)
+    End Sub
+
+    ''' <summary>
+    ''' Keeps the first failure and closes every window, so that a failure inside a modal window
+    ''' ends the test instead of leaving the window open.
+    ''' </summary>
+    Private Sub Fail(ByVal ex As Exception)
+        If exFailure Is Nothing Then exFailure = ex
+        CloseAll()
+    End Sub
+
+    Private Sub ThreadFailed(ByVal sender As Object, ByVal e As ThreadExceptionEventArgs)
+        Fail(e.Exception)
+    End Sub
+
+    Private Sub CloseAll()
+        For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList
+            frm.Close()
+        Next
     End Sub
 
     ''' <summary>
@@ -78,17 +99,27 @@ Public Module Ui
                 Case Else
                     ' Any other modal form goes to the next answer that is an action.
                     If Not frm.Modal OrElse queAnswers.Count = 0 OrElse Not TypeOf queAnswers.Peek() Is Action(Of Form) Then Continue For
-                    CType(queAnswers.Dequeue(), Action(Of Form))(frm)
+                    ' Run after this tick, so that the timer answers the windows the action opens.
+                    Dim actAnswer = CType(queAnswers.Dequeue(), Action(Of Form))
+                    frm.BeginInvoke(New MethodInvoker(Sub()
+                                                          Try
+                                                              actAnswer(frm)
+                                                          Catch ex As Exception
+                                                              Fail(ex)
+                                                          End Try
+                                                      End Sub))
             End Select
             Exit For
         Next
     End Sub
 
     ''' <summary>
-    ''' Starts the main form as the program does, on a fresh registry key and with no log files.
+    ''' Starts the main form as the program does, on a fresh registry key (holding only the trial
+    ''' key given) and with no log files.
     ''' </summary>
-    Public Function StartMain() As MeterInfo.frmMain
+    Public Function StartMain(Optional ByVal strTrialKey As String = Nothing) As MeterInfo.frmMain
         Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\Telvelia.com", False)
+        If strTrialKey IsNot Nothing Then Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\Telvelia.com\Meter Info\Registration", "Key", strTrialKey)
         For Each strFile As String In Directory.GetFiles(Home, "Meter Info*")
             File.Delete(strFile)
         Next
