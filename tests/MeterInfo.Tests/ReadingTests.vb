@@ -4,7 +4,7 @@ Imports MeterInfo
 Public Class ReadingTests
 
     ''' <summary>The columns of a reading line after the 22-character date.</summary>
-    Private Shared Function Columns(ByVal strPower As String, ByVal strFrequency As String, ByVal strColor As String, ByVal strTag As String) As String
+    Public Shared Function Columns(ByVal strPower As String, ByVal strFrequency As String, ByVal strColor As String, ByVal strTag As String) As String
         Return "   " & strPower & "   " & strFrequency & "   " & strColor & "   " & strTag
     End Function
 

@@ -2,15 +2,6 @@ Imports MeterInfo
 
 Public Class SettingsTests
 
-    ''' <summary>Opens a dialog from the main menu, runs actDialog on it, then closes it as its File > Exit does.</summary>
-    Public Shared Sub WithDialog(Of T As Form)(ByVal mnuItem As ToolStripMenuItem, ByVal actDialog As Action(Of T))
-        Answer(New Action(Of Form)(Sub(frm)
-                                       actDialog(CType(frm, T))
-                                       frm.Close()
-                                   End Sub))
-        mnuItem.PerformClick()
-    End Sub
-
     <Fact>
     Public Sub ColorValues_AreClampedAndSavedOnClosing()
         RunUi(Sub()

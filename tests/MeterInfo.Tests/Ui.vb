@@ -67,9 +67,19 @@ Public Module Ui
     ''' it runs with that form. A message box with no answer queued gets OK.
     ''' </summary>
     Public Sub Answer(ByVal ParamArray objAnswers() As Object)
+        If objAnswers Is Nothing Then objAnswers = {Nothing}
         For Each obj As Object In objAnswers
             queAnswers.Enqueue(obj)
         Next
+    End Sub
+
+    ''' <summary>Opens a dialog from a menu, runs actDialog on it, then closes it as its File > Exit does.</summary>
+    Public Sub WithDialog(Of T As Form)(ByVal mnuItem As ToolStripMenuItem, ByVal actDialog As Action(Of T))
+        Answer(New Action(Of Form)(Sub(frm)
+                                       actDialog(CType(frm, T))
+                                       frm.Close()
+                                   End Sub))
+        mnuItem.PerformClick()
     End Sub
 
     Private Function FieldOf(ByVal obj As Object, ByVal strName As String) As Object
@@ -81,7 +91,8 @@ Public Module Ui
     End Function
 
     Private Sub tmrAnswer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmrAnswer.Tick
-        For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList
+        ' The newest window first: it is the one waiting for an answer.
+        For Each frm As Form In Application.OpenForms.Cast(Of Form).Reverse.ToList
             If Not frm.Visible Then Continue For
             Select Case frm.GetType.Name
                 Case "MessageBoxForm"
