@@ -1,3 +1,5 @@
+Imports MeterInfo
+
 Public Class MainTests
 
     <Fact>
@@ -11,6 +13,31 @@ Public Class MainTests
                   Assert.Equal(DateAdd(DateInterval.Day, 10, Today).GetHashCode.ToString, RegistryValue("Registration", "Key"))
                   Assert.Equal("Register / Buy Now", frm.RegisteredToolStripMenuItem.Text)
                   Assert.Empty(Messages)
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Exit_SavesThePortAndBaud()
+        RunUi(Sub()
+                  Using meter As New StandIn({"1.0E-01,2400"})
+                      Dim frm = StartMain()
+                      frm.lstComPorts.SelectedItem = meter.Port
+                      frm.lstBaudRate.SelectedItem = "19200"
+                      frm.ExitToolStripMenuItem.PerformClick()
+                      Assert.True(frm.IsDisposed)
+                      Assert.Equal({meter.Port, "19200"}, {RegistryValue("ComPort", "Port"), RegistryValue("ComPort", "Baud")})
+                  End Using
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ViewHelp_ShowsHowToUseTheProgram()
+        RunUi(Sub()
+                  Dim frm = StartMain()
+                  WithDialog(Of frmHelp)(frm.ViewHelpToolStripMenuItem, Sub(dlg)
+                                                                            Assert.True(dlg.txtHelp.ReadOnly)
+                                                                            Assert.Contains("Open COM port", dlg.txtHelp.Text)
+                                                                        End Sub)
               End Sub)
     End Sub
 

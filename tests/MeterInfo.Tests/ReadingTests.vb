@@ -61,7 +61,7 @@ Public Class ReadingTests
     End Sub
 
     <Fact>
-    Public Sub Marker_DuringASessionLandsBetweenReadings()
+    Public Sub Marker_LandsBetweenReadingsOrAtOnce()
         RunUi(Sub()
                   Using meter As New StandIn({"1.0E-01,2001", "1.0E-01,2002", "1.0E-01,2003"})
                       Dim frm = StartMain()
@@ -77,6 +77,10 @@ Public Class ReadingTests
                       Assert.EndsWith(" - Marker", strLog(2))
                       Assert.Contains("2002", strLog(3))
                       Assert.True(blnPopup)
+
+                      ' Outside a session the marker is appended at once.
+                      frm.InsertMarkerIntoLogFileToolStripMenuItem.PerformClick()
+                      Assert.EndsWith(" - Marker", File.ReadAllLines(LogFile).Last)
                   End Using
               End Sub)
     End Sub
