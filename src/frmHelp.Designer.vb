@@ -41,6 +41,7 @@ Partial Class frmHelp
         Me.txtHelp.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.txtHelp.Size = New System.Drawing.Size(584, 437)
         Me.txtHelp.TabIndex = 0
+        Me.txtHelp.TabStop = False
         '
         'MenuStrip1
         '
