@@ -88,8 +88,7 @@ Public Class ReadingTests
     <Fact>
     Public Sub Autostart_OpensTheSavedPort()
         Using meter As New StandIn(Enumerable.Repeat("1.0E-01,2400", 300), "0.005")
-            Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\Telvelia.com", False)
-            File.Delete(LogFile)
+            ClearSettingsAndFiles()
             Using key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\Telvelia.com\Meter Info\ComPort")
                 key.SetValue("Port", meter.Port)
                 key.Flush()

@@ -129,16 +129,21 @@ Public Module Ui
     ''' key given) and with no log files.
     ''' </summary>
     Public Function StartMain(Optional ByVal strTrialKey As String = Nothing) As MeterInfo.frmMain
-        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\Telvelia.com", False)
+        ClearSettingsAndFiles()
         If strTrialKey IsNot Nothing Then Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\Telvelia.com\Meter Info\Registration", "Key", strTrialKey)
-        For Each strFile As String In Directory.GetFiles(Home, "Meter Info*")
-            File.Delete(strFile)
-        Next
         Dim frm As MeterInfo.frmMain = MeterInfo.My.MyProject.Forms.frmMain
         frm.Show()
         Application.DoEvents()
         Return frm
     End Function
+
+    ''' <summary>Deletes the program's registry key and its files in My Documents.</summary>
+    Public Sub ClearSettingsAndFiles()
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\Telvelia.com", False)
+        For Each strFile As String In Directory.GetFiles(Home, "Meter Info*")
+            File.Delete(strFile)
+        Next
+    End Sub
 
     Public ReadOnly Property LogFile As String = Path.Combine(Home, "Meter Info.txt")
 
