@@ -70,6 +70,7 @@ Public Class frmMain
                     sp.ReadTimeout = 60000
                     lblTimeout.Text = "COM port timeout is 1 minute."
                 End If
+                Application.DoEvents()
                 fs.WriteLine(MakeNowSameSize(Now) & " - " & "Start")
                 Do While blnContinue
                     ' Blocks until a full line or ReadTimeout. A timeout throws, and the Catch
@@ -208,6 +209,7 @@ Public Class frmMain
                 fs.Close()
             End Using
             btnOpenComPort.Enabled = True
+            Timer1.Enabled = True
         Catch ex As Exception
             tmrComPortTimeout.Enabled = False
             lblTimeout.Visible = False
@@ -712,8 +714,7 @@ Public Class frmMain
         SaveFileDialog1.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments
         SaveFileDialog1.FileName = "Meter Info Modified.txt"
         SaveFileDialog1.Filter = "Text files (*.txt)|*.txt|All files (*.*)|*.*"
-        SaveFileDialog1.ShowDialog()
-        If SaveFileDialog1.FileName <> "" Then
+        If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
             Try
                 Dim fs As System.IO.StreamReader = System.IO.File.OpenText(strLogFileLocation)
                 Do While fs.EndOfStream <> True

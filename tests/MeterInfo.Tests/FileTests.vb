@@ -56,6 +56,10 @@ Public Class FileTests
                                                strDate & "   1.25E-03" & ReadingTests.Columns(".0013   ", "2450", "Green ", "Wi-Fi")})
                   Dim strCommas = Path.Combine(Home, "commas.txt")
                   File.Delete(strCommas)
+                  ' Cancel writes nothing and says nothing.
+                  Answer(Nothing)
+                  frm.AddCommasToLogFileToolStripMenuItem.PerformClick()
+                  Assert.Empty(Messages)
                   Answer(strCommas)
                   frm.AddCommasToLogFileToolStripMenuItem.PerformClick()
 

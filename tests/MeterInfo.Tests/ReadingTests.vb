@@ -40,6 +40,7 @@ Public Class ReadingTests
                       Assert.StartsWith("2999", strTopPowers(0))
                       Assert.StartsWith("2450", strTopPowers(3))
                       Assert.True(frm.btnOpenComPort.Enabled)
+                      Assert.True(frm.Timer1.Enabled)
                       Assert.Empty(Messages)
                   End Using
               End Sub)
