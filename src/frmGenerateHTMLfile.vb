@@ -15,11 +15,18 @@ Public Class frmGenerateHTMLfile
             Exit Sub
         End If
 
-        Dim myFile As System.IO.StreamReader
+        Dim myFile As System.IO.StreamReader = Nothing
         Dim myHTMLFile As System.IO.StreamWriter
 
-        myFile = System.IO.File.OpenText(strLogFileModified)
-        myHTMLFile = System.IO.File.CreateText(strHTMLfileLocation)
+        Try
+            myFile = System.IO.File.OpenText(strLogFileModified)
+            myHTMLFile = System.IO.File.CreateText(strHTMLfileLocation)
+        Catch ex As Exception
+            ' An output location that cannot be written ends here, with the meter file closed.
+            If myFile IsNot Nothing Then myFile.Close()
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Generate HTML file")
+            Exit Sub
+        End Try
 
         myHTMLFile.WriteLine("<!DOCTYPE html>")
         myHTMLFile.WriteLine("<html>")
@@ -293,7 +300,7 @@ Public Class frmGenerateHTMLfile
         Dim intInput As Integer
         Dim intLCtr As Integer
         ' Bounds 0 to 10 give 11 counters. A line with more fields raises an exception, caught
-        ' below, which ends the scan with the counts gathered so far.
+        ' below, which closes the file and ends the scan with the counts gathered so far.
         Dim intCounter(10) As Integer
         Dim strA() As String
 
@@ -306,7 +313,7 @@ Public Class frmGenerateHTMLfile
             intCounter(intLCtr) = 0
         Next intLCtr
 
-        Dim myFile As System.IO.StreamReader
+        Dim myFile As System.IO.StreamReader = Nothing
 
         Try
 
@@ -336,6 +343,7 @@ Public Class frmGenerateHTMLfile
             myFile.Close()
 
         Catch ex As Exception
+            If myFile IsNot Nothing Then myFile.Close()
             MsgBox("Error reading " & strFilename, MsgBoxStyle.Critical, "Read File")
 
         End Try
@@ -359,8 +367,8 @@ Public Class frmGenerateHTMLfile
 
         intColumns = NumberOfColumns(strLogFileModified) + 1
 
-        ' Every line read yields at least one field, so this is False only when no line was read.
-        If intColumns > 1 Then
+        ' A line without commas yields one field, so this is False when no line has a comma.
+        If intColumns > 2 Then
             ' The list holds the column numbers 1 to intLastColumn as text, the form RearrangeData
             ' reads.
             For intLCtr = 1 To intLastColumn

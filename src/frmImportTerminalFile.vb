@@ -43,10 +43,12 @@ Public Class frmImportTerminalFile
         Dim blnFound2Tag As Boolean
         Dim blnDContinueValue As Boolean
         Dim dtePut As Date
+        Dim objLogReaderTextFile As IO.StreamReader = Nothing
+        Dim objLogWriterTextFile As IO.StreamWriter = Nothing
         Try
-            Dim objLogReaderTextFile As IO.StreamReader = IO.File.OpenText(strImportFilename)
+            objLogReaderTextFile = IO.File.OpenText(strImportFilename)
             ' AppendText creates the log file if it does not exist yet.
-            Dim objLogWriterTextFile As IO.StreamWriter = IO.File.AppendText(strLogFileLocation)
+            objLogWriterTextFile = IO.File.AppendText(strLogFileLocation)
             objLogWriterTextFile.WriteLine(MakeNowSameSize(Me.DateTimePicker1.Value) & " - Start")
             Do Until objLogReaderTextFile.EndOfStream
                 blnDContinueValue = True
@@ -65,9 +67,9 @@ Public Class frmImportTerminalFile
                     If intLoc > 0 Then
                         intLoc1 = InStr(strLogReading, ".", CompareMethod.Binary)
                         If intLoc1 > 0 Then
-                            ' The time is taken from the second character up to the first ".",
-                            ' then joined to the picker's date.
-                            strLogTime = Mid(strLogReading, 2, intLoc1 - 1)
+                            ' The time is taken from the second character up to, not including,
+                            ' the first ".", then joined to the picker's date.
+                            strLogTime = Mid(strLogReading, 2, intLoc1 - 2)
                             dtePut = DateTimePicker1.Value.Date & " " & strLogTime
                             ' The picker is moved forward so later lines without a timestamp, and
                             ' the top-ten entries, reuse this time.
@@ -165,6 +167,8 @@ Public Class frmImportTerminalFile
             objLogWriterTextFile.Close()
             MsgBox("Data added to log file.", MsgBoxStyle.Information, "Import Terminal File")
         Catch ex As Exception
+            If objLogReaderTextFile IsNot Nothing Then objLogReaderTextFile.Close()
+            If objLogWriterTextFile IsNot Nothing Then objLogWriterTextFile.Close()
             ' Let the user know what went wrong.
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Import Terminal File")
         End Try

@@ -39,16 +39,16 @@ Public Class frmLogLocation
     Private Sub SaveFileDialog1_FileOk(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles SaveFileDialog1.FileOk
         Try
             If SaveFileDialog1.FileName <> "" Then
-                lblNewLocation.Visible = True
-                lblNewLocation.Text = "New Location: " & SaveFileDialog1.FileName
-                ToolTip1.SetToolTip(lblNewLocation, SaveFileDialog1.FileName)
                 ' AppendText creates a missing file and adds to an existing one without truncating
                 ' it.
                 Dim sw As StreamWriter = File.AppendText(SaveFileDialog1.FileName)
                 sw.WriteLine(MakeNowSameSize(Now) & " - Test write.")
                 sw.Close()
-                ' Path and flag change only after the test line is written, so a failed write
-                ' leaves the old location and nothing is saved.
+                ' Label, path and flag change only after the test line is written, so a failed
+                ' write leaves the old location and nothing is saved.
+                lblNewLocation.Visible = True
+                lblNewLocation.Text = "New Location: " & SaveFileDialog1.FileName
+                ToolTip1.SetToolTip(lblNewLocation, SaveFileDialog1.FileName)
                 strLogFileLocation = SaveFileDialog1.FileName
                 blnSaveToRegistry = True
             End If

@@ -51,9 +51,10 @@ Public Class frmMain
         Dim blnFillSpaces As Boolean
         Dim blnDontSaveGreenValues As Boolean
 
-        Dim fs As System.IO.StreamWriter = System.IO.File.AppendText(strLogFileLocation)
+        Dim fs As System.IO.StreamWriter = Nothing
 
         Try
+            fs = System.IO.File.AppendText(strLogFileLocation)
             strCount = 0
             strSound2Action = Val(strSound2_Action)
             lblTimeout.Visible = True
@@ -217,7 +218,7 @@ Public Class frmMain
             blnContinue = False
             btnOpenComPort.Enabled = True
             Timer1.Enabled = True
-            fs.Close()
+            If fs IsNot Nothing Then fs.Close()
         End Try
 
     End Sub

@@ -37,6 +37,7 @@ Public Class frmPortDescriptions
         Catch ex As Exception
             txtOutput.Text = txtOutput.Text & ex.Message & vbCrLf
         End Try
+        proc.Dispose()
 
     End Sub
 

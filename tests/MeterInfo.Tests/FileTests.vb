@@ -118,24 +118,43 @@ Public Class FileTests
               End Sub)
     End Sub
 
+    ''' <summary>Imports a capture of these lines through File > Import Terminal File, with the picker on 3/4/2026.</summary>
+    Private Shared Sub Import(ByVal frm As frmMain, ByVal strLines As String())
+        Dim strCapture = Path.Combine(Home, "teraterm.log")
+        File.WriteAllLines(strCapture, strLines)
+        WithDialog(Of frmImportTerminalFile)(frm.ImportTerminalFileToolStripMenuItem, Sub(dlg)
+                                                                                         dlg.DateTimePicker1.Value = #3/4/2026#
+                                                                                         Answer(strCapture)
+                                                                                         dlg.btnSelectFile.PerformClick()
+                                                                                         dlg.btnImport.PerformClick()
+                                                                                     End Sub)
+    End Sub
+
     <Fact>
     Public Sub ImportTerminalFile_LogsEachReadingWithThePickersDate()
         RunUi(Sub()
                   Dim frm = StartMain()
-                  Dim strCapture = Path.Combine(Home, "teraterm.log")
-                  File.WriteAllLines(strCapture, {"Interval 1 s", "[10:15:30.123] 1.5E-03,2450", "0578E-08,0000", "[10:15:31.456] 2.5E+01,2300"})
-                  WithDialog(Of frmImportTerminalFile)(frm.ImportTerminalFileToolStripMenuItem, Sub(dlg)
-                                                                                                   dlg.DateTimePicker1.Value = #3/4/2026#
-                                                                                                   Answer(strCapture)
-                                                                                                   dlg.btnSelectFile.PerformClick()
-                                                                                                   dlg.btnImport.PerformClick()
-                                                                                               End Sub)
+                  Import(frm, {"Interval 1 s", "[10:15:30.123] 1.5E-03,2450", "0578E-08,0000", "[10:15:31.456] 2.5E+01,2300"})
                   Assert.Equal({"Data added to log file."}, Messages)
                   Assert.Equal({MakeNowSameSize(#3/4/2026#) & " - Start",
                                 MakeNowSameSize(#3/4/2026 10:15:30 AM#) & ReadingTests.Columns(".0015   ", "2450", "Green ", "Wi-Fi"),
                                 MakeNowSameSize(#3/4/2026 10:15:31 AM#) & ReadingTests.Columns("25      ", "2300", "Red   ", "     ")}, File.ReadAllLines(LogFile))
                   Assert.Equal({25, 0.0015, -1}, intTopPowers.Take(3))
                   Assert.StartsWith("2300     ", strTopPowers(0))
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ImportTerminalFile_ReadsTheTimeOnAGermanSystemAndKeepsTheLinesBeforeABadOne()
+        RunUi(Sub()
+                  Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+                  Dim frm = StartMain()
+                  Import(frm, {"[10:15:30.123] 1.5E-03,2450", "[Wed Mar 04 10:15:31.456 2026] 2.5E+01,2300"})
+                  Assert.Single(Messages)
+                  Dim strLog = File.ReadAllLines(LogFile)
+                  Assert.Equal(2, strLog.Length)
+                  Assert.Equal(MakeNowSameSize(#3/4/2026#) & " - Start", strLog(0))
+                  Assert.StartsWith(MakeNowSameSize(#3/4/2026 10:15:30 AM#) & "   ", strLog(1))
               End Sub)
     End Sub
 

@@ -47,6 +47,22 @@ Public Class ReadingTests
     End Sub
 
     <Fact>
+    Public Sub OpenComPort_WithTheLogFolderGoneSaysSoAndCanOpenAgain()
+        RunUi(Sub()
+                  Using meter As New StandIn({"1.5E-03,2450"})
+                      Dim frm = StartMain()
+                      strLogFileLocation = Path.Combine(Home, "gone", "Meter Info.txt")
+                      frm.lstComPorts.SelectedItem = meter.Port
+                      frm.btnOpenComPort.PerformClick()
+
+                      Assert.Single(Messages)
+                      Assert.True(frm.btnOpenComPort.Enabled)
+                      Assert.True(frm.Timer1.Enabled)
+                  End Using
+              End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Download_StopsAfter1025Lines()
         RunUi(Sub()
                   Using meter As New StandIn(Enumerable.Repeat("1.0E-01,2400", 1100), "0")
