@@ -29,7 +29,7 @@ Module Module1
     ''' and -1 marks an empty slot. Each reading pairs with the detail text at the same index in
     ''' strTopPowers.
     ''' </summary>
-    Public intTopPowers(10) As Double
+    Public dblTopPowers(10) As Double
     Public strTopPowers(10) As String
     Public bytRegistrationIsValid As Byte
     Public strCoordinate1 As String

@@ -175,28 +175,28 @@ Public Class frmImportTerminalFile
     End Sub
 
     ''' <summary>
-    ''' intTopPowers is kept in descending order, index 0 highest. A new value must beat index 9. A
+    ''' dblTopPowers is kept in descending order, index 0 highest. A new value must beat index 9. A
     ''' value equal to an existing entry is ignored. Insertion shifts the lower entries down and
     ''' drops the old index 9.
     ''' </summary>
     Private Sub TopTenPowerLevels2(ByVal strPowerLevel As String, ByVal strFrequency As String)
         Dim x, y As Integer
 
-        If Val(strPowerLevel) > intTopPowers(9) Then
+        If Val(strPowerLevel) > dblTopPowers(9) Then
             For x = 0 To 8
-                If Val(strPowerLevel) = intTopPowers(x) Then
+                If Val(strPowerLevel) = dblTopPowers(x) Then
                     Exit Sub
                 End If
             Next
             For x = 0 To 9
-                If Val(strPowerLevel) > intTopPowers(x) Then
+                If Val(strPowerLevel) > dblTopPowers(x) Then
                     If x < 9 Then
                         For y = 9 To (x + 1) Step -1
-                            intTopPowers(y) = intTopPowers(y - 1)
+                            dblTopPowers(y) = dblTopPowers(y - 1)
                             strTopPowers(y) = strTopPowers(y - 1)
                         Next
                     End If
-                    intTopPowers(x) = Val(strPowerLevel)
+                    dblTopPowers(x) = Val(strPowerLevel)
                     ' Records the frequency and the picker time of the current line.
                     strTopPowers(x) = strFrequency & "     " & DateTimePicker1.Value
                     Exit Sub

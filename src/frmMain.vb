@@ -224,7 +224,7 @@ Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Keeps intTopPowers in descending order with index 0 the strongest, and strTopPowers parallel
+    ''' Keeps dblTopPowers in descending order with index 0 the strongest, and strTopPowers parallel
     ''' to it. Empty slots hold -1 from frmMain_Load. Example: [50,40,30,-1,...] plus 35 gives
     ''' [50,40,35,30,...], and the old tenth entry drops off.
     ''' </summary>
@@ -233,31 +233,31 @@ Public Class frmMain
         Dim intArrayNumber As Integer
         Dim intShiftDown As Integer
 
-        If Val(strPowerLevel) > intTopPowers(9) Then
+        If Val(strPowerLevel) > dblTopPowers(9) Then
 
             'If value is not already in list, see if is top ten and put in correct place
             For intArrayNumber = 0 To 8
                 ' A value equal to one already listed is ignored. A value equal to the tenth entry
                 ' never gets here because of the strict > above.
-                If Val(strPowerLevel) = intTopPowers(intArrayNumber) Then
+                If Val(strPowerLevel) = dblTopPowers(intArrayNumber) Then
                     Exit Sub
                 End If
             Next
 
             ' Since the list is descending, the first smaller entry is the insertion point.
             For intArrayNumber = 0 To 9
-                If Val(strPowerLevel) > intTopPowers(intArrayNumber) Then
+                If Val(strPowerLevel) > dblTopPowers(intArrayNumber) Then
                     If intArrayNumber < 9 Then
                         'Shift values down
                         For intShiftDown = 9 To intArrayNumber + 1 Step -1
                             ' Copies from the bottom up so each entry moves before its slot is
                             ' overwritten.
-                            intTopPowers(intShiftDown) = intTopPowers(intShiftDown - 1)
+                            dblTopPowers(intShiftDown) = dblTopPowers(intShiftDown - 1)
                             strTopPowers(intShiftDown) = strTopPowers(intShiftDown - 1)
                         Next
                     End If
                     'Add in new value
-                    intTopPowers(intArrayNumber) = Val(strPowerLevel)
+                    dblTopPowers(intArrayNumber) = Val(strPowerLevel)
                     strTopPowers(intArrayNumber) = strFrequency & "     " & Now
                     Exit For
                 End If
@@ -308,7 +308,7 @@ Public Class frmMain
 
         'Initialize top powers
         For intArrayNumber = 0 To 9
-            intTopPowers(intArrayNumber) = -1
+            dblTopPowers(intArrayNumber) = -1
             strTopPowers(intArrayNumber) = ""
         Next
 

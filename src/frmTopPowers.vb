@@ -28,7 +28,7 @@ Public Class frmTopPowers
         txtTopTenPowerLevels.Text = ""
 
         For intCount = 0 To 9
-            If intTopPowers(intCount) <> -1 Then txtTopTenPowerLevels.Text = txtTopTenPowerLevels.Text & MakeNumberNormal(intTopPowers(intCount).ToString) & "   " & strTopPowers(intCount) & vbNewLine
+            If dblTopPowers(intCount) <> -1 Then txtTopTenPowerLevels.Text = txtTopTenPowerLevels.Text & MakeNumberNormal(dblTopPowers(intCount).ToString) & "   " & strTopPowers(intCount) & vbNewLine
         Next intCount
         ' Moves the caret to the end and scrolls there so the last line stays visible.
         txtTopTenPowerLevels.SelectionStart = txtTopTenPowerLevels.TextLength
@@ -68,7 +68,7 @@ Public Class frmTopPowers
                 Dim x As Integer
                 For x = 0 To 9
                     ' -1 marks the slot as empty so UpdateData skips it.
-                    intTopPowers(x) = -1
+                    dblTopPowers(x) = -1
                     strTopPowers(x) = ""
                 Next x
                 ' Clears the box now instead of on the next tick.

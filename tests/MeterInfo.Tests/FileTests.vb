@@ -139,7 +139,7 @@ Public Class FileTests
                   Assert.Equal({MakeNowSameSize(#3/4/2026#) & " - Start",
                                 MakeNowSameSize(#3/4/2026 10:15:30 AM#) & ReadingTests.Columns(".0015   ", "2450", "Green ", "Wi-Fi"),
                                 MakeNowSameSize(#3/4/2026 10:15:31 AM#) & ReadingTests.Columns("25      ", "2300", "Red   ", "     ")}, File.ReadAllLines(LogFile))
-                  Assert.Equal({25, 0.0015, -1}, intTopPowers.Take(3))
+                  Assert.Equal({25, 0.0015, -1}, dblTopPowers.Take(3))
                   Assert.StartsWith("2300     ", strTopPowers(0))
               End Sub)
     End Sub

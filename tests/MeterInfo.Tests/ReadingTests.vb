@@ -36,7 +36,7 @@ Public Class ReadingTests
                                    strLog.Skip(1).Select(Function(s) s.Substring(22)))
                       Assert.Equal({Color.Green, Color.Yellow, Color.Red, Color.Red}, lstColors)
                       Assert.Equal("30      ", frm.lblPower.Text)
-                      Assert.Equal({30, 25, 5.5, 0.0015, -1, -1, -1, -1, -1, -1}, intTopPowers.Take(10))
+                      Assert.Equal({30, 25, 5.5, 0.0015, -1, -1, -1, -1, -1, -1}, dblTopPowers.Take(10))
                       Assert.StartsWith("2999", strTopPowers(0))
                       Assert.StartsWith("2450", strTopPowers(3))
                       Assert.True(frm.btnOpenComPort.Enabled)

@@ -76,7 +76,7 @@ Public Class SettingsTests
                       Dim strLog = File.ReadAllLines(LogFile)
                       Assert.Equal(2, strLog.Length)
                       Assert.Equal("   2.50E+01   2401   Red      Wi-Fi", strLog(1).Substring(22))
-                      Assert.Equal(0.15, intTopPowers(1))
+                      Assert.Equal(0.15, dblTopPowers(1))
                   End Using
               End Sub)
     End Sub
@@ -85,9 +85,9 @@ Public Class SettingsTests
     Public Sub TopTen_ShowsSavesAndClearsTheReadings()
         RunUi(Sub()
                   Dim frm = StartMain()
-                  intTopPowers(0) = 25
+                  dblTopPowers(0) = 25
                   strTopPowers(0) = "2401     12/15/2026 10:00:00"
-                  intTopPowers(1) = 0.5
+                  dblTopPowers(1) = 0.5
                   strTopPowers(1) = "2300     12/15/2026 10:00:01"
                   frm.ShowTopTenPowerLevelsToolStripMenuItem.PerformClick()
                   Dim frmTop = MeterInfo.My.MyProject.Forms.frmTopPowers
@@ -104,7 +104,7 @@ Public Class SettingsTests
                   frmTop.ClearDataToolStripMenuItem.PerformClick()
                   Assert.Equal({"Clear top ten power levels?"}, Messages)
                   Assert.Equal("", frmTop.txtTopTenPowerLevels.Text)
-                  Assert.Equal(-1, intTopPowers(0))
+                  Assert.Equal(-1, dblTopPowers(0))
               End Sub)
     End Sub
 
