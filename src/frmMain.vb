@@ -5,11 +5,10 @@ Public Class frmMain
     ''' the next line.
     ''' </summary>
     Dim blnContinue As Boolean
-    Dim blnInsertMaker As Boolean
+    Dim blnInsertMarker As Boolean
     Dim blnMute As Boolean
     Dim strPort As String
     Dim strBaud As String
-    Dim strImportFilename As String
 
     Private Sub btnOpenComPort_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenComPort.Click
 
@@ -21,7 +20,7 @@ Public Class frmMain
                 btnOpenComPort.Enabled = False
                 lblPower.Text = ""
                 lblFrequency.Text = ""
-                blnInsertMaker = False
+                blnInsertMarker = False
                 blnContinue = True
                 ' Does not return until the session ends.
                 ConnectAndDisplayData()
@@ -40,23 +39,23 @@ Public Class frmMain
     Private Sub ConnectAndDisplayData()
 
         Dim strPowerTotal As String
-        Dim strCount As Integer
+        Dim intCount As Integer
         Dim intComma As Integer
         Dim strPowerLevel As String
         Dim strColor As String
-        Dim sngSound2ActionPlus As Double
-        Dim sngSound2ActionMinus As Double
-        Dim strSound2Action As Double
-        Dim intStart As Integer
-        Dim blnFillSpaces As Boolean
-        Dim blnDontSaveGreenValues As Boolean
+        Dim dblLowEnd As Double
+        Dim dblHighEnd As Double
+        Dim dblSound2Action As Double
+        Dim intLabelWidth As Integer
+        Dim blnTagWritten As Boolean
+        Dim blnDontSaveRecord As Boolean
 
         Dim fs As System.IO.StreamWriter = Nothing
 
         Try
             fs = System.IO.File.AppendText(strLogFileLocation)
-            strCount = 0
-            strSound2Action = Val(strSound2_Action)
+            intCount = 0
+            dblSound2Action = Val(strSound2_Action)
             lblTimeout.Visible = True
             tmrComPortTimeout.Enabled = True
             ' The Using block disposes the port even when ReadLine throws. The log writer is
@@ -78,7 +77,7 @@ Public Class frmMain
                     ' ends the session with a message box.
                     strPowerTotal = sp.ReadLine
                     If chkDownloadFromMeter.Checked Then
-                        strCount = strCount + 1
+                        intCount = intCount + 1
                     End If
                     intComma = InStr(strPowerTotal, ",")
                     If intComma > 0 Then
@@ -99,10 +98,8 @@ Public Class frmMain
                                 lblPower.ForeColor = System.Drawing.Color.Red
                         End Select
                         lblFrequency.Text = Mid(strPowerTotal, intComma + 1)
-                        ' The names run opposite to their values: Plus holds the frequency minus
-                        ' the tolerance, and Minus holds the frequency plus it.
-                        sngSound2ActionPlus = Val(lblFrequency.Text) - Val(strSound2_Action_Var)
-                        sngSound2ActionMinus = Val(lblFrequency.Text) + Val(strSound2_Action_Var)
+                        dblLowEnd = Val(lblFrequency.Text) - Val(strSound2_Action_Var)
+                        dblHighEnd = Val(lblFrequency.Text) + Val(strSound2_Action_Var)
                     Else
                         strPowerLevel = strPowerTotal
                         lblPower.Text = strPowerLevel
@@ -114,17 +111,15 @@ Public Class frmMain
                     ' label, count toward a download and let a pending marker be written.
                     If strPowerTotal <> "" Then
 
-                        ' The local variable shadows the module setting of the same name, so the
-                        ' setting must be qualified here. A green reading then skips the whole log
-                        ' line, including tag, GPS and newline, but still sounds and counts for
-                        ' the top ten.
-                        If strColor = "Green" And Module1.blnDontSaveGreenValues Then
-                            blnDontSaveGreenValues = True
+                        ' With the setting on, a green reading skips the whole log line, including
+                        ' tag, GPS and newline, but still sounds and counts for the top ten.
+                        If strColor = "Green" And blnDontSaveGreenValues Then
+                            blnDontSaveRecord = True
                         Else
-                            blnDontSaveGreenValues = False
+                            blnDontSaveRecord = False
                         End If
 
-                        If Not blnDontSaveGreenValues Then
+                        If Not blnDontSaveRecord Then
                             ' A format other than S, D or SD writes no timestamp or values. The
                             ' padding, GPS and newline below are still written.
                             Select Case strNumberFormat
@@ -143,38 +138,38 @@ Public Class frmMain
                             End If
                         End If
 
-                        blnFillSpaces = False
+                        blnTagWritten = False
                         ' Sound 2 fires when the configured target lies within the tolerance of
                         ' the reading. With the defaults 2448 and 47, a frequency of 2401 gives
                         ' the window 2354..2448 and fires; 2400 gives 2353..2447 and does not.
-                        If strSound2Action >= sngSound2ActionPlus And strSound2Action <= sngSound2ActionMinus Then
+                        If dblSound2Action >= dblLowEnd And dblSound2Action <= dblHighEnd Then
                             If Not blnMute Then
                                 PlaySound2()
                             End If
-                            If Not blnDontSaveGreenValues Then
+                            If Not blnDontSaveRecord Then
                                 fs.Write("   " & strSound2_Action_Tag)
-                                blnFillSpaces = True
+                                blnTagWritten = True
                             End If
                         End If
 
                         ' Pads with as many spaces as the tag is long, or 5 if it is empty, so
                         ' later columns line up whether or not the tag was written. The default
                         ' tag "Wi-Fi" is also 5 characters.
-                        If Not blnFillSpaces Then
-                            If Not blnDontSaveGreenValues Then
-                                intStart = Len(strSound2_Action_Tag)
-                                If intStart = 0 Then
-                                    intStart = 5
+                        If Not blnTagWritten Then
+                            If Not blnDontSaveRecord Then
+                                intLabelWidth = Len(strSound2_Action_Tag)
+                                If intLabelWidth = 0 Then
+                                    intLabelWidth = 5
                                 End If
-                                fs.Write("   " & StrDup(intStart, " "))
+                                fs.Write("   " & StrDup(intLabelWidth, " "))
                             End If
                         End If
 
-                        If blnGetGPSdata And Not blnDontSaveGreenValues Then
+                        If blnGetGPSdata And Not blnDontSaveRecord Then
                             fs.Write("   " & strCoordinate1 & " " & strCoordinate2)
                         End If
 
-                        If Not blnDontSaveGreenValues Then
+                        If Not blnDontSaveRecord Then
                             fs.Write(vbNewLine)
                         End If
 
@@ -185,9 +180,9 @@ Public Class frmMain
                     ' Each reading line is built from several Write calls. Writing a requested
                     ' marker only at this point keeps it from landing in the middle of a reading
                     ' line.
-                    If blnInsertMaker Then
+                    If blnInsertMarker Then
                         fs.WriteLine(MakeNowSameSize(Now) & " - " & "Marker")
-                        blnInsertMaker = False
+                        blnInsertMarker = False
                         frmPopup.Show()
                     End If
 
@@ -199,7 +194,7 @@ Public Class frmMain
                     If chkDownloadFromMeter.Checked Then
                         ' The counter rises only in download mode and includes empty lines, so the
                         ' session stops after exactly 1025 lines.
-                        If strCount = 1025 Then
+                        If intCount = 1025 Then
                             blnContinue = False
                             MsgBox("Download from meter complete.", MsgBoxStyle.Information, "Download From Meter")
                         End If
@@ -909,7 +904,7 @@ Public Class frmMain
     Private Sub InsertMarkerIntoLogFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InsertMarkerIntoLogFileToolStripMenuItem.Click
 
         If blnContinue Then
-            blnInsertMaker = True
+            blnInsertMarker = True
         Else
             Try
                 Dim fs As System.IO.StreamWriter = System.IO.File.AppendText(strLogFileLocation)
