@@ -37,11 +37,11 @@ Public Class frmImportTerminalFile
         Dim strPower As String
         Dim strColor As String
         Dim dblFrequency As Double
-        Dim intlow_end As Double
-        Dim inthigh_end As Double
+        Dim dblLowEnd As Double
+        Dim dblHighEnd As Double
         Dim blnDontSaveRecord As Boolean
-        Dim blnFound2Tag As Boolean
-        Dim blnDContinueValue As Boolean
+        Dim blnTagWritten As Boolean
+        Dim blnProcessLine As Boolean
         Dim dtePut As Date
         Dim objLogReaderTextFile As IO.StreamReader = Nothing
         Dim objLogWriterTextFile As IO.StreamWriter = Nothing
@@ -51,18 +51,18 @@ Public Class frmImportTerminalFile
             objLogWriterTextFile = IO.File.AppendText(strLogFileLocation)
             objLogWriterTextFile.WriteLine(MakeNowSameSize(Me.DateTimePicker1.Value) & " - Start")
             Do Until objLogReaderTextFile.EndOfStream
-                blnDContinueValue = True
+                blnProcessLine = True
                 strLogReading = objLogReaderTextFile.ReadLine()
                 ' A line equal to this exact text is skipped.
                 If strLogReading = "0578E-08,0000" Then
-                    blnDContinueValue = False
+                    blnProcessLine = False
                 End If
                 ' Lines containing "Interval" (case-sensitive) are skipped.
                 intLoc = InStr(strLogReading, "Interval", CompareMethod.Binary)
                 If intLoc > 0 Then
-                    blnDContinueValue = False
+                    blnProcessLine = False
                 End If
-                If blnDContinueValue Then
+                If blnProcessLine Then
                     intLoc = InStr(strLogReading, "]", CompareMethod.Binary)
                     If intLoc > 0 Then
                         intLoc1 = InStr(strLogReading, ".", CompareMethod.Binary)
@@ -104,8 +104,8 @@ Public Class frmImportTerminalFile
                         dblFrequency = Val(lblFrequency.Text)
                         ' Sound window around the line's frequency, e.g. frequency 100 and
                         ' variance 5 give 95 to 105.
-                        intlow_end = dblFrequency - Val(strSound2_Action_Var)
-                        inthigh_end = dblFrequency + Val(strSound2_Action_Var)
+                        dblLowEnd = dblFrequency - Val(strSound2_Action_Var)
+                        dblHighEnd = dblFrequency + Val(strSound2_Action_Var)
                     Else
                         strPower = strLogReading
                         lblPower.Text = strPower
@@ -135,17 +135,17 @@ Public Class frmImportTerminalFile
                                 PlaySound1()
                             End If
                         End If
-                        blnFound2Tag = False
-                        If dblSound2Action >= intlow_end And dblSound2Action <= inthigh_end Then
+                        blnTagWritten = False
+                        If dblSound2Action >= dblLowEnd And dblSound2Action <= dblHighEnd Then
                             PlaySound2()
                             If blnDontSaveRecord = False Then
                                 objLogWriterTextFile.Write("   " & strSound2_Action_Tag)
-                                blnFound2Tag = True
+                                blnTagWritten = True
                             End If
                         End If
                         ' When no tag was written, blanks of the tag's width keep columns aligned;
                         ' 5 blanks when the tag is empty.
-                        If blnFound2Tag = False Then
+                        If blnTagWritten = False Then
                             If blnDontSaveRecord = False Then
                                 intLabelWidth = Len(strSound2_Action_Tag)
                                 If intLabelWidth = 0 Then
@@ -159,7 +159,7 @@ Public Class frmImportTerminalFile
                             objLogWriterTextFile.Write(vbNewLine)
                         End If
                         'adjust topten values if needed
-                        TopTenPowerLevels2(strPower, lblFrequency.Text)
+                        TopTenPowerLevels(strPower, lblFrequency.Text)
                     End If
                 End If
             Loop
@@ -179,7 +179,7 @@ Public Class frmImportTerminalFile
     ''' value equal to an existing entry is ignored. Insertion shifts the lower entries down and
     ''' drops the old index 9.
     ''' </summary>
-    Private Sub TopTenPowerLevels2(ByVal strPowerLevel As String, ByVal strFrequency As String)
+    Private Sub TopTenPowerLevels(ByVal strPowerLevel As String, ByVal strFrequency As String)
         Dim x, y As Integer
 
         If Val(strPowerLevel) > dblTopPowers(9) Then
