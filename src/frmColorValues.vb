@@ -4,8 +4,8 @@ Public Class frmColorValues
     ''' </summary>
     Private Sub frmColorValues_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Val gives 0 for empty or non-numeric text, so such entries become 0.1.
-        If Val(txtGreen.Text) = "0" Then txtGreen.Text = "0.1"
-        If Val(txtYellow.Text) = "0" Then txtYellow.Text = "0.1"
+        If Val(txtGreen.Text) = 0 Then txtGreen.Text = "0.1"
+        If Val(txtYellow.Text) = 0 Then txtYellow.Text = "0.1"
         If Val(txtGreen.Text) > 1998 Then txtGreen.Text = "1998"
         If Val(txtYellow.Text) > 1999 Then txtYellow.Text = "1999"
         ' Yellow must exceed green: green 6, yellow 5.8 gives yellow 7. Green stops at 1998 so that

@@ -194,7 +194,7 @@ Public Class frmGenerateHTMLfile
             For intLCtr = 0 To intHowMany
                 ' Items come from Str, which puts a space before positive numbers. Val reads " 3"
                 ' as 3, and minus 1 gives array index 2.
-                strB = strB & strA(CInt((Val(lstColumns2.Items(intLCtr)) - 1))) & ","
+                strB = strB & strA(CInt(Val(lstColumns2.Items(intLCtr)) - 1)) & ","
             Next intLCtr
 
             If strB <> "" Then
@@ -238,7 +238,7 @@ Public Class frmGenerateHTMLfile
         Dim intLen As Integer
 
         gpsCheck = False
-        intLen = CInt(strA.Length)
+        intLen = strA.Length
 
         ' Shorter strings, including empty ones, return False.
         If intLen > 9 Then
@@ -297,14 +297,14 @@ Public Class frmGenerateHTMLfile
     Private Function NumberOfColumns(strFilename As String) As Integer 'display the max columns found in the file
 
         Dim intColCtr As Integer
-        Dim intInput As Integer
+        Dim intMaxColumns As Integer
         Dim intLCtr As Integer
         ' Bounds 0 to 10 give 11 counters. A line with more fields raises an exception, caught
         ' below, which closes the file and ends the scan with the counts gathered so far.
         Dim intCounter(10) As Integer
         Dim strA() As String
 
-        intInput = 0
+        intMaxColumns = 0
         NumberOfColumns = 0
         intLastColumn = 0
         blnGPSDataFound = False
@@ -335,8 +335,8 @@ Public Class frmGenerateHTMLfile
                 Next intLCtr
 
 
-                If intColCtr > intInput Then
-                    intInput = intColCtr
+                If intColCtr > intMaxColumns Then
+                    intMaxColumns = intColCtr
                 End If
             Loop
 
@@ -357,7 +357,7 @@ Public Class frmGenerateHTMLfile
             End If
         Next intLCtr
 
-        Return intInput
+        Return intMaxColumns
 
     End Function
 
@@ -497,7 +497,7 @@ Public Class frmGenerateHTMLfile
         blnGPSDataFound = False
     End Sub
 
-    Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmGenerateHTMLfile_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         lblFilename.Text = ""
         TextBox1.Text = ""
         TextBox2.Text = ""
